@@ -1,0 +1,3 @@
+Public Class viewer
+
+End Class
