@@ -1,6 +1,14 @@
 Public Class MainTests
 
     <Fact>
+    Sub StartShowsTheCheckPageThenCloses()
+        Dim f As New Main()
+        Dim seen = Boxes(Sub() f.Show(), 2)
+        Assert.Equal("Désolé, cette version n'est plus utilisable :" & seen(0), seen(1))
+        Assert.True(Until(Function() f.IsDisposed))
+    End Sub
+
+    <Fact>
     Sub RefreshIntervalFollowsNumberAndUnit()
         Using f = Shown()
             f.Radioheure.Checked = True

@@ -19,15 +19,15 @@ Module Ui
         Return condition()
     End Function
 
-    ' Runs the action and pumps until count message boxes were shown; each is closed and its
-    ' caption and text kept.
+    ' Runs the action and pumps until count message boxes were shown; each is closed and its text
+    ' kept.
     Function Boxes(action As Action, count As Integer) As List(Of String)
         Dim seen As New List(Of String)
         Dim text = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic).GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         Using closer As New Timer With {.Interval = 50}
             AddHandler closer.Tick, Sub()
                                         For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(o) text.DeclaringType.IsInstanceOfType(o)).ToList()
-                                            seen.Add(box.Text & ": " & text.GetValue(box))
+                                            seen.Add(text.GetValue(box))
                                             box.Close()
                                         Next
                                     End Sub
