@@ -23,6 +23,7 @@ Public Class Main
             inet.Navigate(url.Text)
             Check.Enabled = False
             url.Enabled = False
+            arret.Enabled = True
             Me.Text = "LeBonTracker - Connexion..."
             state = 1
         Else
