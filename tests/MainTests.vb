@@ -5,7 +5,7 @@ Public Class MainTests
         Dim f As New Main()
         Dim seen = Boxes(Sub() f.Show(), 2)
         Assert.Equal("Désolé, cette version n'est plus utilisable :" & seen(0), seen(1))
-        Assert.True(Until(Function() f.IsDisposed))
+        Assert.True(f.IsDisposed)
     End Sub
 
     <Fact>
