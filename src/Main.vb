@@ -11,8 +11,8 @@ Public Class Main
     ''' pick its branch.
     ''' </summary>
     Public state As Integer
-    Dim ee, nb_region, nb_catego As Integer
-    Dim eee As String
+    Dim position, nb_region, nb_catego As Integer
+    Dim slice As String
     Dim mb As VariantType
     Dim tab_region(26, 2) As String
     Dim tab_catego(55, 2)
@@ -44,14 +44,14 @@ Public Class Main
             ' InStr is 1-based. With the marker at 100 in a 1000-char page, Right keeps 900 chars
             ' starting one past the marker's first letter. A missing marker gives 0, so the whole
             ' page is kept.
-            ee = InStr(codesource.Text, "listing_thumbs")
-            eee = Microsoft.VisualBasic.Right(codesource.Text, Len(codesource.Text) - ee)
-            codesource.Text = eee
-            ee = InStr(eee, "<table class=""google")
+            position = InStr(codesource.Text, "listing_thumbs")
+            slice = Microsoft.VisualBasic.Right(codesource.Text, Len(codesource.Text) - position)
+            codesource.Text = slice
+            position = InStr(slice, "<table class=""google")
             ' Left keeps the text up to and including the "<" of the table tag. A missing tag
             ' gives 0, so nothing is kept.
-            eee = Microsoft.VisualBasic.Left(codesource.Text, ee)
-            matrice.Text = eee
+            slice = Microsoft.VisualBasic.Left(codesource.Text, position)
+            matrice.Text = slice
             'On efface le codesource pour gagner de la mémoire et du temps de traitement
             codesource.Text = ""
             'lancement de la surveillance (timer.enabled=true)
@@ -62,15 +62,15 @@ Public Class Main
         If (state = 2) Then 'La 2nd passe par le timer
             'changement de la matrice par défaut
             codesource.Text = inet.DocumentText
-            ee = InStr(codesource.Text, "listing_thumbs")
+            position = InStr(codesource.Text, "listing_thumbs")
             ' This slicing must match the baseline slicing exactly, or every check reports a
             ' change.
-            eee = Microsoft.VisualBasic.Right(codesource.Text, Len(codesource.Text) - ee)
-            codesource.Text = eee
-            ee = InStr(eee, "<table class=""google")
-            eee = Microsoft.VisualBasic.Left(codesource.Text, ee)
+            slice = Microsoft.VisualBasic.Right(codesource.Text, Len(codesource.Text) - position)
+            codesource.Text = slice
+            position = InStr(slice, "<table class=""google")
+            slice = Microsoft.VisualBasic.Left(codesource.Text, position)
             ' Plain text equality: any change inside the slice counts, not only new ads.
-            If eee = matrice.Text Then
+            If slice = matrice.Text Then
                 Me.Text = "LeBonTracker - Dernière contrôle sans changement :" + TimeOfDay
             Else
                 Me.Text = "LeBonTracker - Nouvelle(s) annonce(s) ! (à " + TimeOfDay + ")"
@@ -79,7 +79,7 @@ Public Class Main
                 End If
                 ' The new slice becomes the baseline. Monitoring then stops after this one alert,
                 ' and Lancer must be pressed to resume.
-                matrice.Text = eee
+                matrice.Text = slice
 
                 state = 0
                 Timer.Stop()
@@ -129,17 +129,17 @@ Public Class Main
     End Sub
 
     Private Sub majtimer()
-        Dim ttt As Int32
+        Dim interval As Int32
         If Radioheure.Checked = True Then
-            ttt = 3600
+            interval = 3600
         Else
-            ttt = 60
+            interval = 60
         End If
 
         ' 30 minutes gives 1000 * 30 * 60 = 1,800,000 ms. Minimum 1 keeps the interval at 60,000
         ' ms or more.
-        ttt = 1000 * NumericUpDown1.Value * ttt
-        Timer.Interval = ttt
+        interval = 1000 * NumericUpDown1.Value * interval
+        Timer.Interval = interval
     End Sub
 
     Private Sub NumericUpDown1_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDown1.ValueChanged
