@@ -154,7 +154,7 @@ Public Class Main
         majtimer()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Buttontimer.Click
+    Private Sub Buttontimer_Click(sender As Object, e As EventArgs) Handles Buttontimer.Click
         majtimer()
     End Sub
 
