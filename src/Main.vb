@@ -103,8 +103,8 @@ Public Class Main
         state = 2
         Me.Text = "LeBonTracker - Rafraichissement de la page web...."
         inet.Navigate(url.Text)
-        ' Maximum is 10, so wrap before adding or Value would go out of range.
-        If ProgressBar.Value = 10 Then
+        ' Wrap at Maximum before adding, or Value would go out of range.
+        If ProgressBar.Value = ProgressBar.Maximum Then
             ProgressBar.Value = 0
         End If
         ProgressBar.Value = ProgressBar.Value + 1
