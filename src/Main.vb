@@ -13,7 +13,6 @@ Public Class Main
     Public state As Integer
     Dim position, nb_region, nb_catego As Integer
     Dim slice As String
-    Dim mb As VariantType
     Dim tab_region(26, 2) As String
     Dim tab_catego(55, 2)
 
@@ -91,7 +90,7 @@ Public Class Main
                 Check.Enabled = True
                 Me.SetTopLevel(True)
                 If visunotif.Checked = True Then
-                    mb = MsgBox("Y'a du nouveau !", MsgBoxStyle.OkOnly, "Nouvelle(s) annonce(s) !")
+                    MsgBox("Y'a du nouveau !", MsgBoxStyle.OkOnly, "Nouvelle(s) annonce(s) !")
                 End If
             End If
         End If
